@@ -220,7 +220,7 @@ Public Class fMain
 
     ''' <summary>
     ''' DPAPI with CurrentUser scope means only the same Windows user can decrypt the result.
-    ''' Settings copied to another account fall through to DecryptLegacy.
+    ''' Settings copied to another account read back as empty.
     ''' </summary>
     Public Shared Function Encrypt(s As String) As String
         Dim data As Byte() = System.Text.Encoding.UTF8.GetBytes(s)
@@ -228,7 +228,8 @@ Public Class fMain
     End Function
 
     ''' <summary>
-    ''' Text that is not Base64 or not DPAPI data is handed to the legacy decoder instead.
+    ''' Text that is not Base64 is handed to the legacy decoder instead. Base64 that this user
+    ''' can't decrypt comes back empty.
     ''' </summary>
     Public Shared Function Decrypt(s As String) As String
         Try
@@ -236,6 +237,7 @@ Public Class fMain
             Return System.Text.Encoding.UTF8.GetString(data)
         Catch ex As FormatException
         Catch ex As CryptographicException
+            Return ""
         End Try
         Return DecryptLegacy(s)
     End Function
@@ -403,7 +405,11 @@ Public Class fMain
         ' Both sides use the "HH:mm" format, for example "09:30". Starting the timer during the
         ' target minute launches at once, because PrevDate begins empty.
         If CurDate = dteRunTime.Text Then
-            System.Diagnostics.Process.Start(txtRunExe.Text)
+            Try
+                System.Diagnostics.Process.Start(txtRunExe.Text)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 End Class

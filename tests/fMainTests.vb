@@ -49,6 +49,9 @@ Public Class fMainTests
         End Using
         Assert.NotEqual("x=IUQ", Settings.UserID)
         Assert.Equal("AB", fMain.Decrypt(Settings.UserID))
+
+        ' Base64 that this user can't decrypt, as from another account, is not read as legacy.
+        Assert.Equal("", fMain.Decrypt(Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("another account"))))
     End Sub
 
     <Fact>
